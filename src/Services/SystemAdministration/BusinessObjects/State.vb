@@ -1,0 +1,60 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports TALMEBEX.Services.Base.BusinessObjects
+
+Namespace Services.SystemAdministration.BusinessObjects
+    
+    ''' <summary>
+    ''' Wire record for a state with its name and abbreviation. Zipcode.State_ID is a required Guid,
+    ''' so every zip code carries some state identifier.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="State", [Namespace]:="http://schemas.datacontract.org/2004/07/TALMEBEX.Serv"& _ 
+        "ices.SystemAdministration.BusinessObjects")>  _
+    Public Class State
+        Inherits TALMEBEX.Services.Base.BusinessObjects.WICBusinessObject
+        
+        Private IDField As System.Guid
+        
+        ''' <summary>
+        ''' Free text. No length or case rule is enforced here, so any string, including Nothing, is
+        ''' accepted.
+        ''' </summary>
+        Private StateAbbreviationField As String
+        
+        Private StateNameField As String
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property ID() As System.Guid
+            Get
+                Return Me.IDField
+            End Get
+            Set
+                Me.IDField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property StateAbbreviation() As String
+            Get
+                Return Me.StateAbbreviationField
+            End Get
+            Set
+                Me.StateAbbreviationField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property StateName() As String
+            Get
+                Return Me.StateNameField
+            End Get
+            Set
+                Me.StateNameField = value
+            End Set
+        End Property
+    End Class
+End Namespace
