@@ -28,7 +28,7 @@ Public Class ModuleInitializer
     Public Overrides Sub AddServices()
         ' Registered under the interface type, so consumers must ask for ISystemAdminProxyService
         ' and not the concrete class.
-        Me._rootWorkItem.Services.AddNew(Of SystemAdminProxyService, ISystemAdminProxyService)()
+        Me._rootWorkItem.Services.AddNew(Of SystemAdminProxyService.SystemAdminProxyService, ISystemAdminProxyService)()
         MyBase.AddServices()
     End Sub
 

@@ -26,7 +26,7 @@ Namespace SystemAdminProxyService
             ' FaultException, and that before Exception; moving a broader block up would hide the
             ' session check or the retry prompt.
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     ' If the work item holds no SessionID, sessionID keeps its default value and
                     ' is still sent.
@@ -91,7 +91,7 @@ Namespace SystemAdminProxyService
             Dim sessionID As Guid
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     If Me._workitem.Items.Contains("SessionID") Then
                         sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
@@ -145,7 +145,7 @@ Namespace SystemAdminProxyService
             Dim sessionID As Guid
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     If Me._workitem.Items.Contains("SessionID") Then
                         sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
@@ -204,7 +204,7 @@ Namespace SystemAdminProxyService
             Dim localEntity As FoodRulesDatasetEntity = Nothing
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
                     Dim sessionID As Guid
                     ' When _workitem is Nothing, the entity is sent with whatever SessionID it
                     ' already carries.
@@ -288,7 +288,7 @@ Namespace SystemAdminProxyService
             Dim sessionID As Guid
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     If Me._workitem.Items.Contains("SessionID") Then
                         sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
@@ -341,7 +341,7 @@ Namespace SystemAdminProxyService
             Dim sessionID As Guid
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     If Me._workitem.Items.Contains("SessionID") Then
                         sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
@@ -396,7 +396,7 @@ Namespace SystemAdminProxyService
             Dim sessionID As Guid
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
 
                     If Me._workitem.Items.Contains("SessionID") Then
                         sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
@@ -450,7 +450,7 @@ Namespace SystemAdminProxyService
             Dim ReturnEntity As New LocalAgenciesEntity
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
                 End Using
             Catch Ex As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
 
@@ -501,7 +501,7 @@ Namespace SystemAdminProxyService
             Dim returnEntity As New LocalAgenciesEntity
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
                     Dim sessionID As Guid
                     If Me._workitem IsNot Nothing Then
                         If Me._workitem.Items.Contains("SessionID") Then
@@ -581,7 +581,7 @@ Namespace SystemAdminProxyService
             Dim returnEntity As New LocalAgenciesEntity
 
             Try
-                Using Client As New SystemAdministration.SystemAdminServiceClient(_endPoint)
+                Using Client As New SystemAdminServiceClient(_endPoint)
                     Dim sessionID As Guid
                     If Me._workitem IsNot Nothing Then
                         If Me._workitem.Items.Contains("SessionID") Then

@@ -534,11 +534,12 @@ Partial Public Class SystemAdminProxyService
 
 
     ''' <summary>
-    ''' Overload outside the interface. With suppressRelogin True, an expired session skips the new
-    ''' login but still repeats through the parameterless overload. That overload logs in again
-    ''' itself if the session is still missing.
+    ''' With suppressRelogin True, an expired session skips the new login but still repeats
+    ''' through the parameterless overload. That overload logs in again itself if the session is
+    ''' still missing.
     ''' </summary>
-    Public Function GetPeerGroups(ByVal suppressRelogin As Boolean) As PeerGroupReadOnlyDatasetEntity
+    Public Function GetPeerGroups(ByVal suppressRelogin As Boolean) As PeerGroupReadOnlyDatasetEntity _
+        Implements ISystemAdminProxyService.GetPeerGroups
 
         Dim userPrincipalGuid As Guid
         Dim result As PeerGroupReadOnlyDatasetEntity = New PeerGroupReadOnlyDatasetEntity

@@ -177,10 +177,10 @@ Namespace SystemAdminProxyService
         End Function
 
         ''' <summary>
-        ''' Not part of ISystemAdminProxyService. With suppressRelogin True, an expired session
-        ''' skips the flag and Authenticate, but the call is still repeated.
+        ''' With suppressRelogin True, an expired session skips the flag and Authenticate, but the
+        ''' call is still repeated.
         ''' </summary>
-        Public Function GetEBTMessageTypesReadOnly(ByVal suppressRelogin As Boolean) As TALMEBEX.Services.SystemAdministration.BusinessObjects.EBTMessageTypeReadOnlyDatasetEntity
+        Public Function GetEBTMessageTypesReadOnly(ByVal suppressRelogin As Boolean) As TALMEBEX.Services.SystemAdministration.BusinessObjects.EBTMessageTypeReadOnlyDatasetEntity Implements ISystemAdminProxyService.GetEBTMessageTypesReadOnly
             Dim ret = New TALMEBEX.Services.SystemAdministration.BusinessObjects.EBTMessageTypeReadOnlyDatasetEntity()
             Try
                 Using proxy As SystemAdminServiceClient = New SystemAdminServiceClient(_endPoint)
@@ -352,7 +352,7 @@ Namespace SystemAdminProxyService
         ''' <summary>
         ''' Sends no session ID, yet still handles the expired-session fault like the other methods.
         ''' </summary>
-        Public Function GetMyRunner() As String
+        Public Function GetMyRunner() As String Implements ISystemAdminProxyService.GetMyRunner
             ' Returned when a fault reaches ReThrowException and it returns without throwing.
             Dim runner As String = String.Empty
             Try

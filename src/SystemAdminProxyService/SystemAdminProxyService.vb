@@ -476,7 +476,7 @@ Namespace SystemAdminProxyService
         ''' Both ids are nullable and are passed through unchanged. A null id reaches the service as
         ''' null.
         ''' </summary>
-        Public Function GetAuthorizationKeyMessage(ByVal clinicFFID As System.Nullable(Of Integer), ByVal agencyFFID As System.Nullable(Of Integer)) As String Implements TALMEBEX.Interface.ISystemAdminProxyService.GetAuthorizationKeyMessage
+        Public Function GetAuthorizationKeyMessage(ByVal clinicFFID As System.Nullable(Of Integer), ByVal agencyFFID As System.Nullable(Of Integer)) As String Implements ISystemAdminProxyService.GetAuthorizationKeyMessage
 
             Dim authorizationKey As String = String.Empty
             Dim sessionID As Guid
