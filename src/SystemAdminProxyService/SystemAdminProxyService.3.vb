@@ -412,6 +412,7 @@ Namespace SystemAdminProxyService
                 Dim sessionID As Guid
                 If _workitem.Items.Contains("SessionID") Then
                     sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
+                    entity.SessionID = sessionID
                 End If
 
                 result = client.SaveUnappliedDeltas(datasetName, entity)
@@ -459,7 +460,7 @@ Namespace SystemAdminProxyService
                     _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                     Dim authenticationService As IAuthenticationService = _workitem.Services.Get(Of IAuthenticationService)(True)
                     authenticationService.Authenticate()
-                    ' The entity and dataset name are sent again unchanged after the new sign-in.
+                    ' The repeat stamps the new session on the entity before sending it again.
                     result = SaveUnappliedDeltas(datasetName, entity)
                 Else
                     ReThrowException(faultEx)

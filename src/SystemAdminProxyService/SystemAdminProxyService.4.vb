@@ -448,9 +448,21 @@ Namespace SystemAdminProxyService
         Public Function GetSearchLocalAgencies(ByVal agencyName As String, ByVal ffid As Short?, ByVal status As String) As TALMEBEX.Services.SystemAdministration.BusinessObjects.LocalAgenciesEntity Implements ISystemAdminProxyService.GetSearchLocalAgencies
 
             Dim ReturnEntity As New LocalAgenciesEntity
+            Dim sessionID As Guid
 
             Try
                 Using Client As New SystemAdminServiceClient(_endPoint)
+
+                    If Me._workitem.Items.Contains("SessionID") Then
+                        sessionID = CType(Me._workitem.Items.Get("SessionID"), Guid)
+                    End If
+                    ReturnEntity = Client.GetLocalAgencies(sessionID)
+                    ' Keeps the agencies that match each filter given: the name ignoring case, the
+                    ' forward-facing id and the status exactly.
+                    ReturnEntity.LocalAgencyList = If(ReturnEntity.LocalAgencyList, New LocalAgency() {}).Where(Function(a) _
+                        (String.IsNullOrEmpty(agencyName) OrElse (a.Name IsNot Nothing AndAlso a.Name.IndexOf(agencyName, StringComparison.OrdinalIgnoreCase) >= 0)) AndAlso
+                        (Not ffid.HasValue OrElse a.FFLocalAgencyID = ffid.Value) AndAlso
+                        (String.IsNullOrEmpty(status) OrElse a.Status = status)).ToArray()
                 End Using
             Catch Ex As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
 

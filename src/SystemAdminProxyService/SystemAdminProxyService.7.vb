@@ -530,8 +530,11 @@ Namespace SystemAdminProxyService
             Dim value As Boolean = False
             Try
                 Using clientService As New SystemAdminServiceClient(Me._endPoint)
-                    ' The message is sent as given, with no session ID from the work item. A new
-                    ' login repeats the send with the same message.
+                    ' The message carries the work item's session, the only one the service gets,
+                    ' so the repeat after a new login sends the new session.
+                    If Not _workitem Is Nothing AndAlso _workitem.Items.Contains("SessionID") Then
+                        emailMessage.SessionId = DirectCast(_workitem.Items.Get("SessionID"), Guid)
+                    End If
                     value = clientService.SendEmail(emailMessage)
                 End Using
             Catch serviceException As FaultException(Of TALMEBEXServiceException)

@@ -108,7 +108,7 @@ Namespace SystemAdminProxyService
         Private Sub ReThrowException(ByVal ex As FaultException(Of TALMEBEXServiceException))
             If Not ex.Detail Is Nothing Then
                 Dim msg As String = ex.Message & vbNewLine & ex.Detail.Message
-                For Each s As String In ex.Detail.Exceptions
+                For Each s As String In If(ex.Detail.Exceptions, New String() {})
                     msg += vbNewLine & s
                 Next
                 ' The combined text is cut to its first 2000 characters. For example, a
