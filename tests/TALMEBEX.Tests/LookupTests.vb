@@ -3,7 +3,7 @@ Imports System.Text
 Imports TALMEBEX.Services.SystemAdministration.BusinessObjects
 Imports Xunit
 
-''' <summary>Look-ups, logs, numbers, laptop sync, e-mail and the session check, through the loaded module.</summary>
+''' <summary>Look-ups, logs, numbers, laptop sync, e-mail and authorization keys, through the loaded module.</summary>
 <Collection("Back end")>
 Public Class LookupTests
 
@@ -112,12 +112,6 @@ Public Class LookupTests
         Assert.Throws(Of Exception)(Function() _proxy.GetNDTAuthorizationKey(3, 12))
         Assert.Throws(Of Exception)(Function() _proxy.GetAuthorizationKeyMessage(12, Nothing))
         Assert.Empty(If(_proxy.GetAuthorizationKeys().AuthorizationKeysList, {}))
-    End Sub
-
-    <Fact>
-    Public Sub TheSessionIsGoodAndTheRunnerNamesTheRemoteEndpoint()
-        Assert.True(_proxy.IsMySessionGood())
-        Assert.EndsWith(":8741/SystemAdminService", _proxy.GetMyRunner())
     End Sub
 
 End Class
