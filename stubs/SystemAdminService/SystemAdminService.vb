@@ -152,6 +152,12 @@ Public Class SystemAdminService
         Return day.Value.Date + If(time.HasValue, time.Value.TimeOfDay, defaultTime)
     End Function
 
+    ''' <summary>Get<Kind>ForwardFacingID: that kind's row, advanced by one.</summary>
+    Private Function NextForwardFacingID(ByVal sessionId As Guid, ByVal kind As String) As ForwardFacingIDDatasetEntity
+        CheckSession(sessionId)
+        Return New ForwardFacingIDDatasetEntity With {.SessionID = sessionId, .ForwardFacingIDList = {Advance(kind, 1)}}
+    End Function
+
     ''' <summary>Advances the LastID of that kind's forward-facing id row by count and returns the row.</summary>
     Private Function Advance(ByVal kind As String, ByVal count As Integer) As ForwardFacingID
         Dim row = If(Held(Of ForwardFacingIDDatasetEntity)().ForwardFacingIDList, {}).First(Function(r) r.Name = kind)
@@ -502,23 +508,19 @@ Public Class SystemAdminService
 #Region "Numbers, errors, transfers, mail and the session check"
 
     Public Function GetFamilyForwardFacingID(ByVal sessionId As Guid) As ForwardFacingIDDatasetEntity Implements ISystemAdminService.GetFamilyForwardFacingID
-        CheckSession(sessionId)
-        Return New ForwardFacingIDDatasetEntity With {.SessionID = sessionId, .ForwardFacingIDList = {Advance("Family", 1)}}
+        Return NextForwardFacingID(sessionId, "Family")
     End Function
 
     Public Function GetMemberForwardFacingID(ByVal sessionId As Guid) As ForwardFacingIDDatasetEntity Implements ISystemAdminService.GetMemberForwardFacingID
-        CheckSession(sessionId)
-        Return New ForwardFacingIDDatasetEntity With {.SessionID = sessionId, .ForwardFacingIDList = {Advance("Member", 1)}}
+        Return NextForwardFacingID(sessionId, "Member")
     End Function
 
     Public Function GetErrorForwardFacingID(ByVal sessionId As Guid) As ForwardFacingIDDatasetEntity Implements ISystemAdminService.GetErrorForwardFacingID
-        CheckSession(sessionId)
-        Return New ForwardFacingIDDatasetEntity With {.SessionID = sessionId, .ForwardFacingIDList = {Advance("Error", 1)}}
+        Return NextForwardFacingID(sessionId, "Error")
     End Function
 
     Public Function GetFIForwardFacingID(ByVal sessionId As Guid) As ForwardFacingIDDatasetEntity Implements ISystemAdminService.GetFIForwardFacingID
-        CheckSession(sessionId)
-        Return New ForwardFacingIDDatasetEntity With {.SessionID = sessionId, .ForwardFacingIDList = {Advance("FI", 1)}}
+        Return NextForwardFacingID(sessionId, "FI")
     End Function
 
     ''' <summary>Reserves numRequested FI numbers and returns the first of them.</summary>
