@@ -78,7 +78,7 @@ Namespace SystemAdminProxyService
                 ' Any other error, including client construction or a bad session cast, goes to
                 ' ReThrowException. Its MsgBoxResult decides whether to retry or close.
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     ' A Retry choice recurses with the same inputs. The user can repeat this with
@@ -162,7 +162,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     ' Resends the same entity object. Its SessionID was already changed in place,
@@ -228,7 +228,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     returnEntity = SearchLocalAgency(agencyName, agencyId, status)
@@ -285,7 +285,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     returnEntity = GetClinics(id)
@@ -339,7 +339,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     ' The Retry path also drops the caller's sessionId and uses the work item's
@@ -394,7 +394,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     returnEntity = GetNewClinics()
@@ -468,7 +468,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     returnEntity = SaveClinics(id, entity)
@@ -534,7 +534,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     returnEntity = SearchClinic(clinicId, clinicName, localAgencyId, status)
@@ -592,7 +592,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     listManagementEntity = GetListManagement()
@@ -669,7 +669,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim result As MsgBoxResult
                 result = ReThrowException(ex)
-                If result.Equals(Nothing) Then
+                If result = Nothing Then
                     'Dont do a thing
                 ElseIf result.Equals(MsgBoxResult.Retry) Then
                     ' Resends the same entity, whose SessionID was already changed in place.

@@ -62,7 +62,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     ' Retry repeats the whole call with a new client. Any other answer closes the
                     ' application.
                     If eResult.Equals(MsgBoxResult.Retry) Then
@@ -122,7 +122,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(timeEx, blnIsLastAttempt)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         _timesTried = _timesTried + 1
                         ' On the eleventh retry the count goes back to 0. With a work item the
@@ -178,7 +178,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetTheError(errorId)
                     Else
@@ -224,7 +224,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetErrorMessages()
                     Else
@@ -290,7 +290,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = SaveErrorMessages(entity)
                     Else
@@ -335,7 +335,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(timeEx, blnIsLastAttempt)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         _timesTried = _timesTried + 1
                         ' After the eleventh retry the count resets. Without a work item the
@@ -384,7 +384,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetUnappliedDeltas(datasetName)
                     Else
@@ -429,7 +429,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(timeEx, blnIsLastAttempt)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         _timesTried = _timesTried + 1
                         ' After the eleventh retry the count resets. Without a work item the
@@ -479,7 +479,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = SaveUnappliedDeltas(datasetName, entity)
                     Else
@@ -530,7 +530,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetFamilyForwardFacingID()
                     Else
@@ -577,7 +577,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetMemberForwardFacingID()
                     Else
@@ -624,7 +624,7 @@ Namespace SystemAdminProxyService
                 Dim eResult As MsgBoxResult = ReThrowException(ex)
 
                 'If there are no more faulted timestamps and the server has not taken the request - try again
-                If Not eResult.Equals(Nothing) Then
+                If Not eResult = Nothing Then
                     If eResult.Equals(MsgBoxResult.Retry) Then
                         result = GetErrorForwardFacingID()
                     Else

@@ -69,7 +69,7 @@ Namespace SystemAdminProxyService
                 ' Only exceptions that are not WCF faults reach this prompt. Each Retry adds a
                 ' nested call to this method.
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     ' Retry calls the method again with the same argument. Any other answer closes
                     ' the application.
                     If result.Equals(MsgBoxResult.Retry) Then
@@ -125,7 +125,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetFIForwardFacingID()
                     Else
@@ -179,7 +179,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetFoodRules()
                     Else
@@ -260,7 +260,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         ' Retry resends the same entity, including the SessionID set on the
                         ' previous attempt.
@@ -319,7 +319,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetLocalAgency(id)
                     Else
@@ -371,7 +371,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetNewLocalAgency()
                     Else
@@ -426,7 +426,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetLocalAgencies()
                     Else
@@ -487,7 +487,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         Return GetSearchLocalAgencies(agencyName, ffid, status)
                     Else
@@ -566,7 +566,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         ' Retry resends the same id and entity.
                         Return SaveLocalAgency(id, entity)
@@ -641,7 +641,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(Ex)
             Catch Ex As Exception
                 Dim result As MsgBoxResult = ReThrowException(Ex)
-                If Not result.Equals(Nothing) Then
+                If Not result = Nothing Then
                     If result.Equals(MsgBoxResult.Retry) Then
                         ' Retry resends the same entity with the SessionID from the previous
                         ' attempt.

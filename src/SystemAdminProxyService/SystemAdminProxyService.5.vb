@@ -72,7 +72,7 @@ Partial Public Class SystemAdminProxyService
             Dim retry As MsgBoxResult = ReThrowException(ex)
             ' Nothing converts to zero, which no MsgBoxResult member uses. A zero answer leaves
             ' result unchanged and neither retries nor closes.
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetSystemMessages(businessArea)
                 Else
@@ -132,7 +132,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetMessages()
                 Else
@@ -204,7 +204,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     ' The repeat sends the same entity object, already stamped with the session
                     ' ID.
@@ -264,7 +264,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetSystemParmeters()
                 Else
@@ -331,7 +331,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = SaveSystemParameters(entity)
                 Else
@@ -389,7 +389,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetSecurity()
                 Else
@@ -455,7 +455,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = SaveSecurity(entity)
                 Else
@@ -517,7 +517,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetPeerGroups()
                 Else
@@ -534,9 +534,8 @@ Partial Public Class SystemAdminProxyService
 
 
     ''' <summary>
-    ''' With suppressRelogin True, an expired session skips the new login but still repeats
-    ''' through the parameterless overload. That overload logs in again itself if the session is
-    ''' still missing.
+    ''' With suppressRelogin True, an expired session skips the new login and the repeat: it is
+    ''' rethrown to the caller.
     ''' </summary>
     Public Function GetPeerGroups(ByVal suppressRelogin As Boolean) As PeerGroupReadOnlyDatasetEntity _
         Implements ISystemAdminProxyService.GetPeerGroups
@@ -563,11 +562,10 @@ Partial Public Class SystemAdminProxyService
                     _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                     Dim authenticationService As IAuthenticationService = _workitem.Services.Get(Of IAuthenticationService)(True)
                     authenticationService.Authenticate()
+                    result = GetPeerGroups()
+                Else
+                    ReThrowException(ex)
                 End If
-
-                ' Calls the parameterless overload, so suppressRelogin applies to this first
-                ' attempt only; neither repeat path passes the flag on.
-                result = GetPeerGroups()
             Else
                 ReThrowException(ex)
             End If
@@ -579,9 +577,9 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
-                    result = GetPeerGroups()
+                    result = GetPeerGroups(suppressRelogin)
                 Else
                     CloseApplication()
                 End If
@@ -637,7 +635,7 @@ Partial Public Class SystemAdminProxyService
 
         Catch ex As Exception
             Dim retry As MsgBoxResult = ReThrowException(ex)
-            If Not retry.Equals(Nothing) Then
+            If Not retry = Nothing Then
                 If retry.Equals(MsgBoxResult.Retry) Then
                     result = GetSignatureCapture()
                 Else

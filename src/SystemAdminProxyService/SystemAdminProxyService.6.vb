@@ -60,7 +60,7 @@ Implements ISystemAdminProxyService.GetSignatureCaptureByBenefitFamily
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 ' Retry repeats the whole call as a nested call of this method, and any other
                 ' answer closes the application. There is no retry count, so each Retry adds one
                 ' more level of nesting.
@@ -128,7 +128,7 @@ Implements ISystemAdminProxyService.SaveSignatureCapture
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     ' The retry syncs the entity's SessionID from the work item again before
                     ' sending, and it re-sends the same entity instance.
@@ -186,7 +186,7 @@ Implements ISystemAdminProxyService.SearchStaffPersons
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _searchResults = SearchStaffPersons(userId, firstName, lastName, localAgencyId)  'Call same method and hope for the best
                 Else
@@ -240,7 +240,7 @@ Implements ISystemAdminProxyService.GetSynchAdmin
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _synchAdmin = GetSynchAdmin()  'Call same method and hope for the best
                 Else
@@ -297,7 +297,7 @@ Implements ISystemAdminProxyService.SaveSynchAdmin
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _synchAdmin = SaveSynchAdmin(entity) 'Call the same method and hope for the best
                 Else
@@ -368,7 +368,7 @@ Implements ISystemAdminProxyService.GetAuthorizationKeys
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _authorizationKeys = GetAuthorizationKeys()  'Call same method and hope for the best
                 Else
@@ -422,7 +422,7 @@ Implements ISystemAdminProxyService.GetUITemplates
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _uiTemplates = GetUITemplates()  'Call same method and hope for the best
                 Else
@@ -479,7 +479,7 @@ Implements ISystemAdminProxyService.SaveUITemplates
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _uiTemplates = SaveUITemplates(entity) 'Call the same method and hope for the best
                 Else
@@ -532,7 +532,7 @@ Implements ISystemAdminProxyService.GetUIImages
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
                     _uiImages = GetUIImages()  'Call same method and hope for the best
                 Else
@@ -566,19 +566,16 @@ Implements ISystemAdminProxyService.GetUIImages
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
             If ex.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
-                ' With suppressRelogin set, no flag is raised and no login is asked for before the
-                ' second call, so that call goes out with the same session ID that was just
-                ' rejected.
+                ' With suppressRelogin set, no flag is raised, no login is asked for and the call
+                ' is not repeated: the rejected session goes back to the caller as an exception.
                 If Not suppressRelogin Then
                     _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain") 'notify Shell app to notify that a call is being made for login again
                     Dim auth As IAuthenticationService = _workitem.Services.Get(Of IAuthenticationService)(True)
                     auth.Authenticate()
+                    _uiImages = GetUIImages() 'try to get the entity again
+                Else
+                    ReThrowException(ex)
                 End If
-                ' The retry goes to the parameterless overload, not back to this one, so
-                ' suppressRelogin covers only this first attempt. If the session is still missing
-                ' on that second call, that overload raises SetForLoginAgain and logs the user in
-                ' after all.
-                _uiImages = GetUIImages() 'try to get the entity again
             Else
                 ReThrowException(ex)
             End If
@@ -589,11 +586,10 @@ Implements ISystemAdminProxyService.GetUIImages
         Catch ex As Exception
             Dim _result As MsgBoxResult
             _result = ReThrowException(ex)
-            If Not _result.Equals(Nothing) Then
+            If Not _result = Nothing Then
                 If _result.Equals(MsgBoxResult.Retry) Then
-                    ' The retry also goes to the parameterless overload, so suppressRelogin no
-                    ' longer applies from here on.
-                    _uiImages = GetUIImages()  'Call same method and hope for the best
+                    ' The retry passes suppressRelogin on.
+                    _uiImages = GetUIImages(suppressRelogin)  'Call same method and hope for the best
                 Else
                     CloseApplication()
                 End If

@@ -90,7 +90,7 @@ Namespace SystemAdminProxyService
                 ' Errors that are not faults, such as connection failures, go through
                 ' ReThrowException. Its answer decides whether the whole call is made again.
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     ' Retry repeats the call with the same arguments, which opens a new client and
                     ' reads the session ID again. Any other answer goes to CloseApplication.
                     If Ret.Equals(MsgBoxResult.Retry) Then
@@ -148,7 +148,7 @@ Namespace SystemAdminProxyService
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
                 ' The answer is checked before acting. A Retry answer calls GetAllUsers again from
                 ' the start, and any other answer closes the application.
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = GetAllUsers()
                     Else
@@ -199,7 +199,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = GetUser(id)
                     Else
@@ -265,7 +265,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = SaveUser(id, entity)
                     Else
@@ -317,7 +317,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = GetNewUser()
                     Else
@@ -368,7 +368,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = GetAllStates()
                     Else
@@ -420,7 +420,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = GetZipCodeLookUp(zipCode)
                     Else
@@ -471,7 +471,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         TransferFamily(oldClinicId, newClinicId, stfpId)
                     Else
@@ -511,7 +511,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = SaveDisconnectedDiffgram(delta)
                     Else
@@ -553,7 +553,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = SendEmail(emailMessage)
                     Else
@@ -609,7 +609,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(fe)
             Catch ex As Exception
                 Dim Ret As MsgBoxResult = ReThrowException(ex)
-                If Not Ret.Equals(Nothing) Then
+                If Not Ret = Nothing Then
                     If Ret.Equals(MsgBoxResult.Retry) Then
                         value = SearchSynchLog(startDate, endDate)
                     Else

@@ -70,7 +70,7 @@ Namespace SystemAdminProxyService
                 ' call and closing the application. A Nothing result leaves ret unchanged.
                 Dim selectedButton = ReThrowException(ex)
 
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = GetEBTMessageLogs(startdt, starttm, endDt, endTm, economicUnitNr, messageTypes, statuses, maxItems)
                     Else
@@ -127,7 +127,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = SaveEBTMessageLogs(entity)
                     Else
@@ -164,7 +164,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = GetEBTMessageTypesReadOnly()
                     Else
@@ -177,8 +177,8 @@ Namespace SystemAdminProxyService
         End Function
 
         ''' <summary>
-        ''' With suppressRelogin True, an expired session skips the flag and Authenticate, but the
-        ''' call is still repeated.
+        ''' With suppressRelogin True, an expired session skips the flag, Authenticate and the
+        ''' repeat: it is rethrown to the caller.
         ''' </summary>
         Public Function GetEBTMessageTypesReadOnly(ByVal suppressRelogin As Boolean) As TALMEBEX.Services.SystemAdministration.BusinessObjects.EBTMessageTypeReadOnlyDatasetEntity Implements ISystemAdminProxyService.GetEBTMessageTypesReadOnly
             Dim ret = New TALMEBEX.Services.SystemAdministration.BusinessObjects.EBTMessageTypeReadOnlyDatasetEntity()
@@ -197,12 +197,11 @@ Namespace SystemAdminProxyService
 
                         Dim authenticationService As Microsoft.Practices.CompositeUI.Services.IAuthenticationService = _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True)
                         authenticationService.Authenticate()
-                    End If
 
-                    ' This repeats through the parameterless overload, and suppressRelogin is not
-                    ' passed on. If the session is still expired there, that overload's own
-                    ' handler signs in again.
-                    ret = GetEBTMessageTypesReadOnly()
+                        ret = GetEBTMessageTypesReadOnly()
+                    Else
+                        ReThrowException(ex)
+                    End If
                 Else
                     ReThrowException(ex)
                 End If
@@ -210,10 +209,10 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
-                        ' Also repeats through the parameterless overload.
-                        ret = GetEBTMessageTypesReadOnly()
+                        ' The repeat passes suppressRelogin on.
+                        ret = GetEBTMessageTypesReadOnly(suppressRelogin)
                     Else
                         CloseApplication()
                     End If
@@ -248,7 +247,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = GetEBTOnlineFileSequenceNumbers()
                     Else
@@ -296,7 +295,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = SaveEBTOnlineFileSequenceNumbers(entity)
                     Else
@@ -337,7 +336,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         ret = SearchBatchLog(batchCd, startDate, startTime, endDate, endTime)
                     Else
@@ -374,7 +373,7 @@ Namespace SystemAdminProxyService
                 ReThrowException(ex)
             Catch ex As Exception
                 Dim selectedButton = ReThrowException(ex)
-                If Not selectedButton.Equals(Nothing) Then
+                If Not selectedButton = Nothing Then
                     If selectedButton.Equals(MsgBoxResult.Retry) Then
                         runner = GetMyRunner()
                     Else

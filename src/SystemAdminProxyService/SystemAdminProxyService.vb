@@ -66,8 +66,8 @@ Namespace SystemAdminProxyService
             ' it, which is why every caller catches faults before the general Exception handler.
             If TypeOf ex Is CommunicationException Then
 
-                ' Without a work item no dialog is shown and Retry is returned, so the caller
-                ' tries the call again straight away.
+                ' Without a work item no dialog is shown, and the failure is rethrown to the
+                ' caller.
                 If Not _workitem Is Nothing Then
                     Dim sReason As String = GetCommunicationExceptionReason(CType(ex, CommunicationException))
 
@@ -80,9 +80,8 @@ Namespace SystemAdminProxyService
 
                     Return iResult
                 Else
-                    iResult = MsgBoxResult.Retry
-
-                    Return iResult
+                    Dim x As New Exception(ex.Message, ex.InnerException)
+                    Throw x
                 End If
             Else
                 ' The wrapper keeps the original message and inner exception, but callers see a
@@ -327,9 +326,9 @@ Namespace SystemAdminProxyService
                     srvClient.Abort()
                 End If
                 Dim ret As MsgBoxResult = ReThrowException(ex)
-                ' Nothing is passed here as an Object, so ret.Equals(Nothing) compares the enum
-                ' against a null reference.
-                If ret.Equals(Nothing) Then
+                ' Nothing converts to zero, which no MsgBoxResult member uses: a zero answer
+                ' neither retries nor closes.
+                If ret = Nothing Then
                 Else
                     ' MessageBox.Show returns a DialogResult, and it is compared with
                     ' MsgBoxResult.Retry. Both enums give Retry the value 4.
@@ -393,7 +392,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
 
                 Dim ret As MsgBoxResult = ReThrowException(ex)
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 
@@ -451,7 +450,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
 
                 Dim ret As MsgBoxResult = ReThrowException(ex)
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 
@@ -513,7 +512,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
 
                 Dim ret As MsgBoxResult = ReThrowException(ex)
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 
@@ -575,7 +574,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
 
                 Dim ret As MsgBoxResult = ReThrowException(ex)
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 
@@ -635,7 +634,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim ret As MsgBoxResult = ReThrowException(ex)
 
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 
@@ -779,7 +778,7 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 Dim ret As MsgBoxResult = ReThrowException(ex)
 
-                If ret.Equals(Nothing) Then
+                If ret = Nothing Then
                 Else
                     If ret.Equals(MsgBoxResult.Retry) Then
 

@@ -4,6 +4,9 @@ Imports Microsoft.Practices.CompositeUI.Services
 Imports TALMEBEX.SystemAdminProxyService
 Imports Xunit
 
+' Collections run one after another, so the "No back end" tests run while the stand-in is down.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>The back-end stand-in, hosted once in the test process for every test.</summary>
 Public Class BackEndFixture
     Implements IDisposable

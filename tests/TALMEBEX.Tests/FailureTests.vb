@@ -28,12 +28,15 @@ Public Class FailureTests
     End Sub
 
     <Fact>
-    Public Sub SuppressingReloginStillSignsInOnceThroughTheRepeat()
+    Public Sub SuppressingReloginRefusesAnExpiredSessionWithoutSigningIn()
         Dim loaded As New LoadedModule(signedIn:=False)
 
-        Assert.Equal(3, loaded.Proxy.GetPeerGroups(True).PeerGroupList.Length)
+        Assert.StartsWith("Session does not exist", Assert.Throws(Of Exception)(Function() loaded.Proxy.GetPeerGroups(True)).Message)
+        Assert.StartsWith("Session does not exist", Assert.Throws(Of Exception)(Function() loaded.Proxy.GetUIImages(True)).Message)
+        Assert.StartsWith("Session does not exist", Assert.Throws(Of Exception)(Function() loaded.Proxy.GetEBTMessageTypesReadOnly(True)).Message)
 
-        Assert.Equal(1, loaded.SignIns)
+        Assert.Equal(0, loaded.SignIns)
+        Assert.False(loaded.Root.Items.Contains("SetForLoginAgain"))
     End Sub
 
     <Fact>
@@ -53,6 +56,19 @@ Public Class FailureTests
     Public Sub TheConnectedItemChoosesTheEndpoint()
         Assert.EndsWith(":8742/SystemAdminLocalService", New LoadedModule(connected:=False).Proxy.GetMyRunner())
         Assert.EndsWith(":8741/SystemAdminService", New LoadedModule(connected:=True).Proxy.GetMyRunner())
+    End Sub
+
+End Class
+
+''' <summary>Calls made while no back end answers: the "Back end" collection's stand-in is not up.</summary>
+<Collection("No back end")>
+Public Class UnreachableBackEndTests
+
+    <Fact>
+    Public Sub WithoutAWorkItemAnUnreachableServerIsRethrownNotRetried()
+        Dim proxy As New SystemAdminProxyService.SystemAdminProxyService()
+
+        Assert.Throws(Of Exception)(Function() proxy.SaveBroadcastMessages(New BroadcastMessageDatasetEntity()))
     End Sub
 
 End Class
