@@ -24,9 +24,9 @@ Namespace SystemAdminProxyService
         ''' <returns>CacheConfigEntity </returns>
         Public Function GetCacheConfigs() As CacheConfigDatasetEntity Implements ISystemAdminProxyService.GetCacheConfigs
 
-            ' If the work item has no "SessionID" item, id stays at its default value and the call
+            ' If the work item has no "SessionID" item, sId stays at its default value and the call
             ' still goes out with it.
-            Dim id As System.Guid
+            Dim sId As System.Guid
             ' Starts as Nothing. When an error path neither throws nor retries, the caller gets
             ' Nothing back.
             Dim cacheConfig As CacheConfigDatasetEntity = Nothing
@@ -39,11 +39,11 @@ Namespace SystemAdminProxyService
                         ' A "SessionID" item that is not a Guid makes CType throw here. The
                         ' general Exception handler below then catches it and the user is offered
                         ' a retry.
-                        id = CType(_workitem.Items.Get("SessionID"), Guid)
+                        sId = CType(_workitem.Items.Get("SessionID"), Guid)
                     End If
 
 
-                    cacheConfig = client.GetCacheConfigs(id)
+                    cacheConfig = client.GetCacheConfigs(sId)
 
                 End Using
 
@@ -108,7 +108,7 @@ Namespace SystemAdminProxyService
         ''' <remarks></remarks>
         Public Function SaveCacheConfig(ByVal entity As CacheConfigDatasetEntity) As CacheConfigDatasetEntity Implements ISystemAdminProxyService.SaveCacheConfig
 
-            Dim id As System.Guid
+            Dim sId As System.Guid
             Dim cacheConfig As CacheConfigDatasetEntity = Nothing
 
             'Call service and return value
@@ -119,12 +119,12 @@ Namespace SystemAdminProxyService
                     ' entity goes out with whatever SessionID it already carries.
                     If _workitem IsNot Nothing Then
                         If _workitem.Items.Contains("SessionID") Then
-                            id = CType(_workitem.Items.Get("SessionID"), Guid)
+                            sId = CType(_workitem.Items.Get("SessionID"), Guid)
 
                             ' Stamps the current session onto the entity, because the save call
                             ' takes no separate session argument.
-                            If Not entity.SessionID.Equals(id) Then
-                                entity.SessionID = id
+                            If Not entity.SessionID.Equals(sId) Then
+                                entity.SessionID = sId
                             End If
 
                         End If
@@ -142,7 +142,7 @@ Namespace SystemAdminProxyService
                     Dim authService As IAuthenticationService = _workitem.Services.Get(Of IAuthenticationService)(True)
                     authService.Authenticate()
                     ' Reads the session again after Authenticate. If the item is missing, the
-                    ' entity gets the default Guid and not the rejected id.
+                    ' entity gets the default Guid and not the rejected session id.
                     Dim sessionId As System.Guid
                     If _workitem.Items.Contains("SessionID") Then
                         sessionId = CType(_workitem.Items.Get("SessionID"), Guid)
@@ -252,7 +252,7 @@ Namespace SystemAdminProxyService
         ''' argument.
         ''' </summary>
         Public Function GetClinics(ByVal id As System.Guid) As ClinicsDatasetEntity Implements ISystemAdminProxyService.GetClinics
-            Dim screenId As System.Guid
+            Dim sId As System.Guid
             ' Starts as an empty new entity, so failure paths return an empty dataset and not
             ' Nothing.
             Dim returnEntity As New ClinicsDatasetEntity
@@ -261,10 +261,10 @@ Namespace SystemAdminProxyService
 
                 Using client As New SystemAdminServiceClient(_endPoint)
                     If _workitem.Items.Contains("SessionID") Then
-                        screenId = CType(_workitem.Items.Get("SessionID"), Guid)
+                        sId = CType(_workitem.Items.Get("SessionID"), Guid)
                     End If
 
-                    returnEntity = client.GetClinics(screenId, id)
+                    returnEntity = client.GetClinics(sId, id)
 
                 End Using
 
@@ -417,7 +417,7 @@ Namespace SystemAdminProxyService
         ''' item's session when one exists.
         ''' </summary>
         Public Function SaveClinics(ByVal id As System.Guid, ByVal entity As ClinicsDatasetEntity) As ClinicsDatasetEntity Implements ISystemAdminProxyService.SaveClinics
-            Dim screenId As System.Guid
+            Dim sId As System.Guid
             ' Starts as an empty new entity, so failure paths return an empty dataset and not
             ' Nothing.
             Dim returnEntity As New ClinicsDatasetEntity
@@ -427,10 +427,10 @@ Namespace SystemAdminProxyService
                 Using client As New SystemAdminServiceClient(_endPoint)
                     If _workitem IsNot Nothing Then
                         If _workitem.Items.Contains("SessionID") Then
-                            screenId = CType(_workitem.Items.Get("SessionID"), Guid)
+                            sId = CType(_workitem.Items.Get("SessionID"), Guid)
 
-                            If Not entity.SessionID.Equals(screenId) Then
-                                entity.SessionID = screenId
+                            If Not entity.SessionID.Equals(sId) Then
+                                entity.SessionID = sId
                             End If
 
                         End If
@@ -559,7 +559,7 @@ Namespace SystemAdminProxyService
         ''' <returns>ListManagementEntity</returns>
         Public Function GetListManagement() As ListManagementDatasetEntity Implements ISystemAdminProxyService.GetListManagement
 
-            Dim id As System.Guid
+            Dim sId As System.Guid
             ' Starts as Nothing, unlike the search and clinic methods. Callers must handle Nothing
             ' on error paths that do not retry.
             Dim listManagementEntity As ListManagementDatasetEntity = Nothing
@@ -569,9 +569,9 @@ Namespace SystemAdminProxyService
 
                 Using client As New SystemAdminServiceClient(_endPoint)
                     If _workitem.Items.Contains("SessionID") Then
-                        id = CType(_workitem.Items.Get("SessionID"), Guid)
+                        sId = CType(_workitem.Items.Get("SessionID"), Guid)
                     End If
-                    listManagementEntity = client.GetListManagement(id)
+                    listManagementEntity = client.GetListManagement(sId)
 
                 End Using
 
@@ -618,7 +618,7 @@ Namespace SystemAdminProxyService
         ''' <remarks></remarks>
         Public Function SaveListManagement(ByVal entity As ListManagementDatasetEntity) As ListManagementDatasetEntity Implements ISystemAdminProxyService.SaveListManagement
 
-            Dim id As System.Guid
+            Dim sId As System.Guid
             ' Starts as Nothing, unlike the search and clinic methods. Callers must handle Nothing
             ' on error paths that do not retry.
             Dim listMgmntEntity As ListManagementDatasetEntity = Nothing
@@ -630,12 +630,12 @@ Namespace SystemAdminProxyService
 
                     If _workitem IsNot Nothing Then
                         If _workitem.Items.Contains("SessionID") Then
-                            id = CType(_workitem.Items.Get("SessionID"), Guid)
+                            sId = CType(_workitem.Items.Get("SessionID"), Guid)
 
                             ' Stamps the current session onto the entity, because the save call
                             ' takes no separate session argument.
-                            If Not entity.SessionID.Equals(id) Then
-                                entity.SessionID = id
+                            If Not entity.SessionID.Equals(sId) Then
+                                entity.SessionID = sId
                             End If
                         End If
                     End If
@@ -652,7 +652,7 @@ Namespace SystemAdminProxyService
                     Dim authService As IAuthenticationService = _workitem.Services.Get(Of IAuthenticationService)(True)
                     authService.Authenticate()
                     ' Reads the session again after login. A missing item leaves the entity with
-                    ' the default Guid instead of the rejected id.
+                    ' the default Guid instead of the rejected session id.
                     Dim sessionId As System.Guid
                     If _workitem.Items.Contains("SessionID") Then
                         sessionId = CType(_workitem.Items.Get("SessionID"), Guid)

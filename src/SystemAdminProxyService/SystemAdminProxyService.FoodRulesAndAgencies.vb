@@ -48,7 +48,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     ' The replayed call reads SessionID from _workitem.Items again. The new
                     ' session only takes effect if authentication stores it there.
                     AuthenticationService.Authenticate()
@@ -110,7 +110,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     ' Same replay as in GetFINumber. The call takes no arguments, so only the
@@ -141,7 +141,7 @@ Namespace SystemAdminProxyService
         Public Function GetFoodRules() As TALMEBEX.Services.SystemAdministration.BusinessObjects.FoodRulesDatasetEntity Implements ISystemAdminProxyService.GetFoodRules
             ' Stays Nothing unless the service call returns, so callers must handle Nothing when a
             ' handler falls through.
-            Dim localGetFoodRule As FoodRulesDatasetEntity = Nothing
+            Dim foodRules As FoodRulesDatasetEntity = Nothing
             Dim sessionID As Guid
 
             Try
@@ -153,7 +153,7 @@ Namespace SystemAdminProxyService
 
                     ' The proxy method is plural and the service operation singular. Both names
                     ' are kept as they stand.
-                    localGetFoodRule = Client.GetFoodRule(sessionID)
+                    foodRules = Client.GetFoodRule(sessionID)
                 End Using
             Catch Ex As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
 
@@ -165,7 +165,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     ' The replayed call reads the refreshed SessionID from the work item.
@@ -192,7 +192,7 @@ Namespace SystemAdminProxyService
 
             ' Reached after a successful call or after a handler falls through without returning.
             ' In the second case the value is Nothing.
-            Return localGetFoodRule
+            Return foodRules
         End Function
 
         ''' <summary>
@@ -235,7 +235,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     ' The entity still carries the expired session at this point, so it must be
                     ' refreshed before the replay.
                     AuthenticationService.Authenticate()
@@ -306,7 +306,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     ' Replays with the same id after re-authentication.
@@ -359,7 +359,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     Return GetNewLocalAgency()
@@ -413,7 +413,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     ' Replays with no arguments. Only the refreshed SessionID differs.
@@ -474,7 +474,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     ' Replays with the same search arguments.
@@ -541,7 +541,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     ' The entity still carries the expired session here and is refreshed below
                     ' before the replay.
                     AuthenticationService.Authenticate()
@@ -618,7 +618,7 @@ Namespace SystemAdminProxyService
                     Me._workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
 
                     'set the session again to replay the method
-                    Dim AuthenticationService As IAuthenticationService = CType(Me._workitem.Services.Get(Of IAuthenticationService)(True), IAuthenticationService)
+                    Dim AuthenticationService As IAuthenticationService = Me._workitem.Services.Get(Of IAuthenticationService)(True)
                     AuthenticationService.Authenticate()
 
                     'Next refresh the session id and save the entity again

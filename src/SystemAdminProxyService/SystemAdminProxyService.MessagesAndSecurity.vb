@@ -23,7 +23,7 @@ Partial Public Class SystemAdminProxyService
     Public Function GetSystemMessages(ByVal businessArea As String) As MessagesReadOnlyDatasetEntity _
         Implements ISystemAdminProxyService.GetSystemMessages
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As MessagesReadOnlyDatasetEntity = Nothing
 
         Try
@@ -35,11 +35,11 @@ Partial Public Class SystemAdminProxyService
                 If _workitem.Items.Contains("SessionID") Then
                     ' Read only when the key exists; otherwise the Guid keeps its default value
                     ' and is sent as is.
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the system messages
-                result = client.GetSystemMessages(userPrincipalGuid, businessArea)
+                result = client.GetSystemMessages(sessionID, businessArea)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -99,7 +99,7 @@ Partial Public Class SystemAdminProxyService
     Public Function GetMessages() As MessagesEntity _
           Implements ISystemAdminProxyService.GetMessages
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As MessagesEntity = Nothing
 
         Try
@@ -107,11 +107,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the system messages
-                result = client.GetMessages(userPrincipalGuid)
+                result = client.GetMessages(sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -158,7 +158,7 @@ Partial Public Class SystemAdminProxyService
     Public Function SaveMessages(ByVal entity As MessagesEntity) As MessagesEntity _
         Implements ISystemAdminProxyService.SaveMessages
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As MessagesEntity = Nothing
 
         Try
@@ -166,11 +166,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                     ' Stamps the current session, so an entity loaded under an earlier session is
                     ' saved under the signed-in user's one.
-                    If Not entity.SessionID.Equals(userPrincipalGuid) Then
-                        entity.SessionID = userPrincipalGuid
+                    If Not entity.SessionID.Equals(sessionID) Then
+                        entity.SessionID = sessionID
                     End If
                 End If
 
@@ -186,12 +186,12 @@ Partial Public Class SystemAdminProxyService
                 authenticationService.Authenticate()
 
                 ' The new login stores a new session ID, which is copied into entity before the
-                ' repeat. If the key is missing, userPrincipalGuid keeps what it held before the
+                ' repeat. If the key is missing, sessionID keeps what it held before the
                 ' fault.
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                entity.SessionID = userPrincipalGuid
+                entity.SessionID = sessionID
                 result = SaveMessages(entity)
             Else
                 ReThrowException(ex)
@@ -231,7 +231,7 @@ Partial Public Class SystemAdminProxyService
     ''' </summary>
     Public Function GetSystemParmeters() As SystemParametersEntity _
        Implements ISystemAdminProxyService.GetSystemParmeters
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As SystemParametersEntity = Nothing
 
         Try
@@ -239,11 +239,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the system parameters
-                result = client.GetSystemParameters(userPrincipalGuid)
+                result = client.GetSystemParameters(sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -289,7 +289,7 @@ Partial Public Class SystemAdminProxyService
     Public Function SaveSystemParameters(ByVal entity As SystemParametersEntity) As SystemParametersEntity _
         Implements ISystemAdminProxyService.SaveSystemParameters
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As SystemParametersEntity = Nothing
 
         Try
@@ -297,9 +297,9 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
-                    If Not entity.SessionID.Equals(userPrincipalGuid) Then
-                        entity.SessionID = userPrincipalGuid
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
+                    If Not entity.SessionID.Equals(sessionID) Then
+                        entity.SessionID = sessionID
                     End If
                 End If
 
@@ -315,9 +315,9 @@ Partial Public Class SystemAdminProxyService
                 authenticationService.Authenticate()
 
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                entity.SessionID = userPrincipalGuid
+                entity.SessionID = sessionID
 
                 result = SaveSystemParameters(entity)
             Else
@@ -356,7 +356,7 @@ Partial Public Class SystemAdminProxyService
     Public Function GetSecurity() As SecurityDatasetEntity _
        Implements ISystemAdminProxyService.GetSecurity
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As SecurityDatasetEntity = Nothing
 
         Try
@@ -364,11 +364,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the security
-                result = client.GetSecurity(userPrincipalGuid)
+                result = client.GetSecurity(sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -414,7 +414,7 @@ Partial Public Class SystemAdminProxyService
     Public Function SaveSecurity(ByVal entity As SecurityDatasetEntity) As SecurityDatasetEntity _
         Implements ISystemAdminProxyService.SaveSecurity
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As SecurityDatasetEntity = Nothing
 
         Try
@@ -422,9 +422,9 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
-                    If Not entity.SessionID.Equals(userPrincipalGuid) Then
-                        entity.SessionID = userPrincipalGuid
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
+                    If Not entity.SessionID.Equals(sessionID) Then
+                        entity.SessionID = sessionID
                     End If
                 End If
 
@@ -440,9 +440,9 @@ Partial Public Class SystemAdminProxyService
                 authenticationService.Authenticate()
 
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                entity.SessionID = userPrincipalGuid
+                entity.SessionID = sessionID
                 result = SaveSecurity(entity)
             Else
                 ReThrowException(ex)
@@ -481,7 +481,7 @@ Partial Public Class SystemAdminProxyService
     Public Function GetPeerGroups() As PeerGroupReadOnlyDatasetEntity _
         Implements ISystemAdminProxyService.GetPeerGroups
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         ' Starts as an empty dataset, so a handled error without a repeat returns an empty entity
         ' rather than Nothing.
         Dim result As PeerGroupReadOnlyDatasetEntity = New PeerGroupReadOnlyDatasetEntity
@@ -491,11 +491,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the peer groups
-                result = client.GetPeerGroups(userPrincipalGuid)
+                result = client.GetPeerGroups(sessionID)
 
             End Using
 
@@ -540,7 +540,7 @@ Partial Public Class SystemAdminProxyService
     Public Function GetPeerGroups(ByVal suppressRelogin As Boolean) As PeerGroupReadOnlyDatasetEntity _
         Implements ISystemAdminProxyService.GetPeerGroups
 
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         Dim result As PeerGroupReadOnlyDatasetEntity = New PeerGroupReadOnlyDatasetEntity
 
         Try
@@ -548,11 +548,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the peer groups
-                result = client.GetPeerGroups(userPrincipalGuid)
+                result = client.GetPeerGroups(sessionID)
 
             End Using
 
@@ -600,7 +600,7 @@ Partial Public Class SystemAdminProxyService
         Implements ISystemAdminProxyService.GetSignatureCapture
 
         ' Get Signature Capture
-        Dim userPrincipalGuid As Guid
+        Dim sessionID As Guid
         ' Empty rather than Nothing, so a handled error without a repeat returns an empty entity.
         Dim result As SignatureCaptureDataSetEntity = New SignatureCaptureDataSetEntity()
 
@@ -609,11 +609,11 @@ Partial Public Class SystemAdminProxyService
 
                 ' Get the session id of the logged in user
                 If _workitem.Items.Contains("SessionID") Then
-                    userPrincipalGuid = CType(_workitem.Items.Get("SessionID"), Guid)
+                    sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
 
                 ' Get the signature capture
-                result = client.GetSignatureCapture(userPrincipalGuid)
+                result = client.GetSignatureCapture(sessionID)
 
             End Using
 

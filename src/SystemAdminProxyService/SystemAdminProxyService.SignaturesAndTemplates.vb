@@ -21,7 +21,7 @@ Implements ISystemAdminProxyService.GetSignatureCaptureByBenefitFamily
         ' Callers get this empty entity back when the call fails and no branch assigns a result.
         Dim _signaturecapture As New SignatureCaptureDataSetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 Dim _sessionID As New Guid
 
                 ' There is no null check on _workitem here, unlike in the save methods, so it must
@@ -30,7 +30,7 @@ Implements ISystemAdminProxyService.GetSignatureCaptureByBenefitFamily
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _signaturecapture = svcEntity.GetSignatureCaptureByBenefitFamily(_sessionID, benefitFamilyID)
+                _signaturecapture = client.GetSignatureCaptureByBenefitFamily(_sessionID, benefitFamilyID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -90,7 +90,7 @@ Implements ISystemAdminProxyService.GetSignatureCaptureByBenefitFamily
 Implements ISystemAdminProxyService.SaveSignatureCapture
         Dim _signaturecapture As New SignatureCaptureDataSetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 ' A missing _workitem or "SessionID" item is tolerated here, and the entity is
                 ' then sent with whatever SessionID it already carries.
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
@@ -99,7 +99,7 @@ Implements ISystemAdminProxyService.SaveSignatureCapture
                     sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                     If Not entity.SessionID.Equals(sessionID) Then entity.SessionID = sessionID
                 End If
-                _signaturecapture = svcEntity.SaveSignatureCapture(entity)
+                _signaturecapture = client.SaveSignatureCapture(entity)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -159,7 +159,7 @@ Implements ISystemAdminProxyService.SearchStaffPersons
         ' result.
         Dim _searchResults As New UserSearchResultsDatasetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 Dim _sessionID As New Guid
 
                 If _workitem.Items.Contains("SessionID") Then
@@ -167,7 +167,7 @@ Implements ISystemAdminProxyService.SearchStaffPersons
                 End If
                 ' All four filters go to the service as given, including a Nothing localAgencyId.
                 ' No filtering or validation is done on this side.
-                _searchResults = svcEntity.SearchStaffPersons(_sessionID, userId, firstName, lastName, localAgencyId)
+                _searchResults = client.SearchStaffPersons(_sessionID, userId, firstName, lastName, localAgencyId)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -215,13 +215,13 @@ Implements ISystemAdminProxyService.GetSynchAdmin
         ' returns Nothing instead of an empty entity.
         Dim _synchAdmin As SynchAdminDatasetEntity = Nothing
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 Dim _sessionID As New Guid
 
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _synchAdmin = svcEntity.GetSynchAdmin(_sessionID)
+                _synchAdmin = client.GetSynchAdmin(_sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -266,14 +266,14 @@ Implements ISystemAdminProxyService.SaveSynchAdmin
         ' save that assigns nothing returns Nothing.
         Dim _synchAdmin As SynchAdminDatasetEntity = Nothing
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
                     Dim sessionID As New Guid
                     'The below code is to make sure all data has the same sessionID as is set in the workitem
                     sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                     If Not entity.SessionID.Equals(sessionID) Then entity.SessionID = sessionID
                 End If
-                _synchAdmin = svcEntity.SaveSynchAdmin(entity)
+                _synchAdmin = client.SaveSynchAdmin(entity)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -343,13 +343,13 @@ Implements ISystemAdminProxyService.GetAuthorizationKeys
         ' An empty keys entity is returned when the call fails and no branch assigns a result.
         Dim _authorizationKeys As New AuthorizationKeysDataSetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 Dim _sessionID As New Guid
 
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _authorizationKeys = svcEntity.GetAuthorizationKeys(_sessionID)
+                _authorizationKeys = client.GetAuthorizationKeys(_sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -397,13 +397,13 @@ Implements ISystemAdminProxyService.GetUITemplates
         ' result.
         Dim _uiTemplates As New UITemplatesDatasetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 Dim _sessionID As New Guid
 
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _uiTemplates = svcEntity.GetUITemplates(_sessionID)
+                _uiTemplates = client.GetUITemplates(_sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -448,14 +448,14 @@ Implements ISystemAdminProxyService.SaveUITemplates
         ' result, and the entity passed in is not returned in that case.
         Dim _uiTemplates As New UITemplatesDatasetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
+            Using client As New SystemAdminServiceClient(_endPoint)
                 If _workitem IsNot Nothing AndAlso _workitem.Items.Contains("SessionID") Then
                     Dim sessionID As New Guid
                     'The below code is to make sure all data has the same sessionID as is set in the workitem
                     sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                     If Not entity.SessionID.Equals(sessionID) Then entity.SessionID = sessionID
                 End If
-                _uiTemplates = svcEntity.SaveUITemplates(entity)
+                _uiTemplates = client.SaveUITemplates(entity)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -507,13 +507,13 @@ Implements ISystemAdminProxyService.GetUIImages
         ' An empty images entity is returned when the call fails and no branch assigns a result.
         Dim _uiImages As New UIImagesDatasetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
-                Dim _sessionID As New Guid("00000000-0000-0000-0000-000000000000")
+            Using client As New SystemAdminServiceClient(_endPoint)
+                Dim _sessionID As Guid = Guid.Empty
 
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _uiImages = svcEntity.GetUIImages(_sessionID)
+                _uiImages = client.GetUIImages(_sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
@@ -555,13 +555,13 @@ Implements ISystemAdminProxyService.GetUIImages
         ' can be skipped.
         Dim _uiImages As New UIImagesDatasetEntity
         Try
-            Using svcEntity As New SystemAdminServiceClient(_endPoint)
-                Dim _sessionID As New Guid("00000000-0000-0000-0000-000000000000")
+            Using client As New SystemAdminServiceClient(_endPoint)
+                Dim _sessionID As Guid = Guid.Empty
 
                 If _workitem.Items.Contains("SessionID") Then
                     _sessionID = CType(_workitem.Items.Get("SessionID"), Guid)
                 End If
-                _uiImages = svcEntity.GetUIImages(_sessionID)
+                _uiImages = client.GetUIImages(_sessionID)
             End Using
 
         Catch ex As FaultException(Of TALMEBEXServiceException)
