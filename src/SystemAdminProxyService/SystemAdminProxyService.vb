@@ -45,7 +45,7 @@ Namespace SystemAdminProxyService
         End Property
 
         ''' <summary>
-        ''' Not read or written by any of the calls shown.
+        ''' Counts the timeout retries of GetTheError, GetUnappliedDeltas and SaveUnappliedDeltas.
         ''' </summary>
         Private _timesTried As Integer
 
@@ -80,14 +80,12 @@ Namespace SystemAdminProxyService
 
                     Return iResult
                 Else
-                    Dim x As New Exception(ex.Message, ex.InnerException)
-                    Throw x
+                    Throw New Exception(ex.Message, ex.InnerException)
                 End If
             Else
                 ' The wrapper keeps the original message and inner exception, but callers see a
                 ' plain Exception and lose the original type and stack trace.
-                Dim x As New Exception(ex.Message, ex.InnerException)
-                Throw x
+                Throw New Exception(ex.Message, ex.InnerException)
             End If
 
         End Function
@@ -96,8 +94,7 @@ Namespace SystemAdminProxyService
         ''' Untyped SOAP faults always end in an exception; they never show a prompt.
         ''' </summary>
         Private Sub ReThrowException(ByVal ex As FaultException)
-            Dim x As New Exception(ex.Message, ex.InnerException)
-            Throw x
+            Throw New Exception(ex.Message, ex.InnerException)
         End Sub
 
         ''' <summary>
@@ -133,8 +130,7 @@ Namespace SystemAdminProxyService
                 Throw x
             Else
                 ' A typed fault with no Detail is wrapped the same way as an untyped fault.
-                Dim x As New Exception(ex.Message, ex.InnerException)
-                Throw x
+                Throw New Exception(ex.Message, ex.InnerException)
             End If
         End Sub
 
@@ -166,8 +162,7 @@ Namespace SystemAdminProxyService
 
                 Return iResult
             Else
-                Dim x As New Exception(ex.Message, ex.InnerException)
-                Throw x
+                Throw New Exception(ex.Message, ex.InnerException)
             End If
 
         End Function
@@ -698,16 +693,6 @@ Namespace SystemAdminProxyService
             Catch ex As Exception
                 If Not srvClient Is Nothing Then
                     srvClient.Abort()
-                End If
-
-                ' Endpoint and other communication failures end up with the same result: the
-                ' aborted client and a Nothing return.
-                If Not TypeOf ex Is EndpointNotFoundException Then
-                    If TypeOf ex Is CommunicationException Then
-
-                    Else
-
-                    End If
                 End If
 
 
